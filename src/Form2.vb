@@ -174,7 +174,11 @@ Err_Routine:
 
         PicFlag = Pflag
         If FlagDay = 1 Then
+            Call DayPicDisplay()
+            Call PicSize()
         Else
+            Call PicDisplay()
+            Call PicSize()
         End If
         If Strings.Right(CurDir(), 1) <> "\" Then
             GcalenFile = CurDir() & "\" & "GCALEN.DEF"

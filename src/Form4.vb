@@ -133,7 +133,7 @@ Public Class Form4
         End If
 
         '休日となる月曜を設定
-        For k = 1 To n_day
+        For k = 1 To nday
             ' From 1973 to 2006 the day after a Sunday holiday becomes the substitute holiday.
             If SkYear >= 1973 And SkYear <= 2006 Then
                 If j(k) = 3 Then
@@ -162,7 +162,7 @@ Public Class Form4
 
         ' From 1986 a day lying between two flagged holidays is itself marked as a holiday.
         If SkYear >= 1986 Then
-            For k = 1 To n_day
+            For k = 1 To nday
                 If j(k) >= 2 And j(k + 2) >= 2 Then
                     j(k + 1) = 2
                     MojiColor(k + 1) = 255

@@ -440,6 +440,7 @@ L1:
 
 
         On Error GoTo L0
+        FileOpen(fn, fpath, OpenMode.Input)
         ' A line starting with "@" followed by a two-digit day marks that day as scheduled and
         ' selects it; the following lines belong to that day, and only the first of them is kept
         ' as its diary text. Lines before any "@" go to slot 0.
@@ -541,6 +542,7 @@ L1:
         End If
 
         On Error GoTo L0
+        FileOpen(fn, fpath, OpenMode.Input)
 
         Input(fn, bline)
         nDayAll = CInt(Val(bline))
@@ -602,10 +604,10 @@ L1:
 
             Else
                 ' A pick already stored for today is reused, so the picture changes only once per
-                ' day and the file is not rewritten.
+                ' day and the file is not rewritten. MakeDayList moved that pick to position nday.
                 If aYear = NowYear And aMonth = NowMonth And aDay = NowDay Then
 
-                    For ii = 1 To DayNumber
+                    For ii = 1 To nday
                         Input(fn, DayFname)
                     Next
                     FileClose()
@@ -627,6 +629,8 @@ L1:
 
         End If
         On Error GoTo L2
+        Form1.PictureBox1.Image = System.Drawing.Image.FromFile(DayFname)
+        Form1.PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
 
         ScalenName = DayFname
         Exit Sub
@@ -672,6 +676,7 @@ L3:
         End If
 
         On Error GoTo L0
+        FileOpen(fn, fpath, OpenMode.Input)
 
         Input(fn, aline)
         Input(fn, aline)
@@ -695,6 +700,7 @@ L3:
         End If
 
         On Error GoTo L0
+        FileOpen(fn, fpath, OpenMode.Input)
 
         fn2 = FreeFile()
 
@@ -705,23 +711,24 @@ L3:
         End If
 
         On Error GoTo L0
+        FileOpen(fn2, fpath2, OpenMode.Output)
         Input(fn, bline)
-        Print(fn2, CStr(nDayAll))
+        PrintLine(fn2, CStr(nDayAll))
         Input(fn, bline)
-        Print(fn2, CStr(nday))
+        PrintLine(fn2, CStr(nday))
         Input(fn, bline)
-        Print(fn2, CStr(DayNumber))
+        PrintLine(fn2, CStr(DayNumber))
         Input(fn, bline)
 
         If flag = 1 Then
-            Print(fn2, bline)
+            PrintLine(fn2, bline)
         ElseIf flag = 2 Then
 
             ' Right("0" & n, 2) pads to two digits, so month 3 becomes "03" and 12 stays "12",
             ' giving the same yyyymmdd layout that DayPicDisplay reads back.
             aNum = NowYear & Right("0" & NowMonth, 2) & Right("0" & NowDay, 2)
 
-            Print(fn2, aNum)
+            PrintLine(fn2, aNum)
 
         End If
 
@@ -732,34 +739,35 @@ L3:
             For j As Integer = 1 To nDayAll - 1
                 If j = DayNumber Then
                     Input(fn, bline)
-                    Print(fn2, aline)
+                    PrintLine(fn2, aline)
                 Else
                     Input(fn, bline)
-                    Print(fn2, bline)
+                    PrintLine(fn2, bline)
                 End If
             Next
             Input(fn, bline)
-            Print(fn2, DayFname)
+            PrintLine(fn2, DayFname)
 
         ElseIf flag = 2 Then
 
             For j As Integer = 1 To nDayAll
                 If j = DayNumber Then
                     Input(fn, bline)
-                    Print(fn2, aline)
+                    PrintLine(fn2, aline)
                 ElseIf j = nday Then
                     Input(fn, bline)
-                    Print(fn2, DayFname)
+                    PrintLine(fn2, DayFname)
                 Else
                     Input(fn, bline)
-                    Print(fn2, bline)
+                    PrintLine(fn2, bline)
                 End If
             Next
         End If
         FileClose()
         FileClose()
-        ' Only DAYCAL.DEF is deleted here; the rewritten list is left in Dummy.DEF.
+        ' The rewritten list in Dummy.DEF takes the place of DAYCAL.DEF.
         Kill(fpath)
+        Rename(fpath2, fpath)
 
         Exit Sub
 L0:

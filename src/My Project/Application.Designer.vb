@@ -1,0 +1,13 @@
+Namespace My
+
+    'アプリケーションの開始: メイン フォームは Form1 です。
+    Partial Friend Class MyApplication
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.WindowsApplication1.Form1
+        End Sub
+
+    End Class
+
+End Namespace
