@@ -42,6 +42,7 @@ Partial Class Form1
         '
         'CheckBox1
         '
+        Me.CheckBox1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.CheckBox1.AutoSize = True
         Me.CheckBox1.Location = New System.Drawing.Point(4, 326)
         Me.CheckBox1.Name = "CheckBox1"
@@ -52,6 +53,7 @@ Partial Class Form1
         '
         'CheckBox2
         '
+        Me.CheckBox2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.CheckBox2.AutoSize = True
         Me.CheckBox2.Location = New System.Drawing.Point(84, 326)
         Me.CheckBox2.Name = "CheckBox2"
@@ -62,6 +64,7 @@ Partial Class Form1
         '
         'CheckBox3
         '
+        Me.CheckBox3.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.CheckBox3.AutoSize = True
         Me.CheckBox3.Location = New System.Drawing.Point(164, 326)
         Me.CheckBox3.Name = "CheckBox3"
@@ -72,6 +75,7 @@ Partial Class Form1
         '
         'CheckBox4
         '
+        Me.CheckBox4.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.CheckBox4.AutoSize = True
         Me.CheckBox4.Location = New System.Drawing.Point(244, 326)
         Me.CheckBox4.Name = "CheckBox4"
@@ -82,6 +86,7 @@ Partial Class Form1
         '
         'CheckBox5
         '
+        Me.CheckBox5.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.CheckBox5.AutoSize = True
         Me.CheckBox5.Location = New System.Drawing.Point(324, 326)
         Me.CheckBox5.Name = "CheckBox5"
@@ -92,6 +97,7 @@ Partial Class Form1
         '
         'CheckBox6
         '
+        Me.CheckBox6.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.CheckBox6.AutoSize = True
         Me.CheckBox6.Location = New System.Drawing.Point(404, 326)
         Me.CheckBox6.Name = "CheckBox6"

@@ -64,6 +64,7 @@ Public Class Form1
         ReadDiary()
         PicDisplay()
         PicRatio()
+        PicSize()
 
         CMmenu.Items.Add("設定", Nothing, AddressOf 設定_Click)
         CMmenu.Items.Add("年間カレンダー", Nothing, AddressOf 年間カレンダー_Click)

@@ -408,9 +408,10 @@ ROUTINE_ERR1:
         On Error GoTo ErrRtn1
         FN = New StreamReader(PicFile)
 
-        ' A first line other than 1 is treated as a special-picture file and refused.
+        ' A first line outside the modes 1 to 4 that 確定 saves is treated as a special-picture
+        ' file and refused.
         Ftemp = FN.ReadLine()
-        If Ftemp <> 1 Then
+        If Val(Ftemp) < 1 Or Val(Ftemp) > 4 Then
             FN.Close()
             MsgBox("特別画像は読めません。", , "")
             Exit Sub

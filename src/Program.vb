@@ -308,9 +308,13 @@ L1:
 
     End Function
 
+    ''' <summary>
+    ''' Fits the form to the picture box: Ctop and Cwidth are the form's start-up size grown by
+    ''' what the picture box has grown beyond PictureHeight x PictureWidth.
+    ''' </summary>
     Public Sub PicSize()
-        Dim Ctop As Integer
-        Dim Cwidth As Integer
+        Dim Ctop As Integer = FormHeight + Form1.PictureBox1.Height - PictureHeight
+        Dim Cwidth As Integer = FormWidth + Form1.PictureBox1.Width - PictureWidth
 
         If Form1.Top + Ctop > FormMaxHeight Then
             Form1.Height = CInt(FormMaxHeight - Form1.Top)
@@ -324,9 +328,10 @@ L1:
             Form1.Height = FormHeight
         End If
 
-        ' The width is kept at no less than 4000 before it is clamped to the right edge.
-        If Cwidth < 4000 Then
-            Cwidth = 4000
+        ' The width is kept at no less than the start-up width before it is clamped to the right
+        ' edge.
+        If Cwidth < FormWidth Then
+            Cwidth = FormWidth
         End If
 
         ' The form is cut back so its right edge does not go past FormMaxWidth.
@@ -445,7 +450,7 @@ L1:
         ' selects it; the following lines belong to that day, and only the first of them is kept
         ' as its diary text. Lines before any "@" go to slot 0.
         Do Until EOF(fn) = True
-            Input(fn, aline)
+            aline = LineInput(fn)
             bline = Left(aline, 1)
             If bline = "@" Then
                 cline = Mid(aline, 2, 2)

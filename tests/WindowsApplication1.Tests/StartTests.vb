@@ -19,7 +19,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub StartReadsTheSettingsFileAndShowsThisMonthsPicture()
-        Dim pic As String = Picture("month.png", 30)
+        Dim pic As String = Picture("month.png", 12)
         Dim lines As New List(Of String) From {"1"}
         For k As Integer = 1 To 21
             lines.Add(If(k = Today.Month, pic, ""))
@@ -35,7 +35,12 @@ Public Class StartTests
         Assert.False(Main.CheckBox2.Checked)
         Assert.True(Main.CheckBox3.Checked)
         Assert.Equal(0, FlagNoPicture)
-        Assert.Equal(30, Main.PictureBox1.Image.Width)
+        Assert.Equal(12, Main.PictureBox1.Image.Width)
+        ' The picture box takes the picture's shape, taller than designed, and the form grows to
+        ' show it whole with the check boxes below it.
+        Assert.Equal(FormWidth, Main.Width)
+        Assert.True(Main.PictureBox1.Bottom < Main.CheckBox1.Top)
+        Assert.True(Main.CheckBox1.Bottom <= Main.ClientSize.Height)
 
         PicName(Today.Month) = Path.Combine(Folder, "missing.png")
         PicDisplay()
