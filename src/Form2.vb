@@ -402,7 +402,6 @@ ROUTINE_ERR1:
         Dim k As Integer
 
         Dim Ftemp As String
-        Dim StrTemp As String
         Dim FN As StreamReader
 
         On Error GoTo ErrRtn1
@@ -422,17 +421,12 @@ ROUTINE_ERR1:
 
         ' Six flag lines follow the paths. The sixth is read only to consume it, and CheckFlag(6)
         ' is always set to "N".
-        StrTemp = FN.ReadLine()
-        CheckFlag(1) = StrTemp
-        StrTemp = FN.ReadLine()
-        CheckFlag(2) = StrTemp
-        StrTemp = FN.ReadLine()
-        CheckFlag(3) = StrTemp
-        StrTemp = FN.ReadLine()
-        CheckFlag(4) = StrTemp
-        StrTemp = FN.ReadLine()
-        CheckFlag(5) = StrTemp
-        StrTemp = FN.ReadLine()
+        CheckFlag(1) = FN.ReadLine()
+        CheckFlag(2) = FN.ReadLine()
+        CheckFlag(3) = FN.ReadLine()
+        CheckFlag(4) = FN.ReadLine()
+        CheckFlag(5) = FN.ReadLine()
+        FN.ReadLine()
         CheckFlag(6) = "N"
 
         FlagStartup = 1

@@ -70,9 +70,7 @@ Public Class Form4
         End Select
 
         '月曜日数
-        Dim ydate As Object = DateSerial(SkYear, SkMonth, 1)
-        Dim ddate As Object = DateValue(ydate)
-        SkWeek = Weekday(ddate, vbSunday)
+        SkWeek = Weekday(DateSerial(SkYear, SkMonth, 1), vbSunday)
 
         '日曜日及び振替休日計算
         For k = 1 To nday
@@ -235,8 +233,6 @@ Public Class Form4
         lx = 20
         ly = 20
 
-        h = 4
-        w = 3
         For k = 1 To h
             nm = ly + 180 * (k - 1)
             For m = 1 To w
@@ -316,7 +312,6 @@ Public Class Form4
         Dim myFont As New Font("Centry", 20, FontStyle.Bold)
 
         myFont = New Font("Arial", 10, FontStyle.Regular)
-        x = x
         myBrush = New SolidBrush(Color.Red)
         ' Headings use the same 27-pixel column step as the day numbers in CalendarDisplay.
         mgForm.DrawString("日", myFont, myBrush, x, y)

@@ -241,18 +241,14 @@ L1:
 
         Dim imageRatio As Double
         imageRatio = ay / ax
-        Dim boxRatio As Double
-        boxRatio = PictureWidth
-        Dim boxRatio2 As Double
-        boxRatio2 = PictureHeight
 
-        If imageRatio * boxRatio < boxRatio2 Then
+        If imageRatio * PictureWidth < PictureHeight Then
             Form1.PictureBox1.Height = PictureHeight
-            Form1.PictureBox1.Width = CInt(boxRatio2 / imageRatio)
+            Form1.PictureBox1.Width = CInt(PictureHeight / imageRatio)
 
         Else
             Form1.PictureBox1.Width = PictureWidth
-            Form1.PictureBox1.Height = CInt(imageRatio * boxRatio)
+            Form1.PictureBox1.Height = CInt(imageRatio * PictureWidth)
 
         End If
 
