@@ -30,7 +30,7 @@ Public Class Form1
         CalYear = NowYear
         CalMonth = NowMonth
         CalDay = NowDay
-        n_day = Date.DaysInMonth(CalYear, CalMonth)
+        CalMonthDays = Date.DaysInMonth(CalYear, CalMonth)
 
         FormHeight = Me.Height
         FormWidth = Me.Width

@@ -15,7 +15,7 @@ Module Module1
     Public NowMonth As Integer
     Public NowDay As Integer
     Public NowWeek As Integer
-    Public n_day As Integer
+    Public CalMonthDays As Integer
     Public CalYear As Integer
     Public CalMonth As Integer
     Public CalDay As Integer
@@ -80,7 +80,7 @@ Module Module1
     Public OldDayFname As String
     Public FlagDay As Integer
     Public MaxFile As Integer
-    Public ScalenName As String
+    Public ShownPicName As String
     Public Declare Function SetCursorPos Lib "user32" (ByVal X As Int64, ByVal Y As Int64) As Int64
     
     Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Int64) As Int64
@@ -205,7 +205,7 @@ Module Module1
         Else
             FlagNoPicture = 0
             Form1.PictureBox1.Image = System.Drawing.Image.FromFile(PicName(picNum))
-            ScalenName = PicName(picNum)
+            ShownPicName = PicName(picNum)
 
             Form1.PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
         End If
@@ -395,7 +395,7 @@ L1:
             FlagNoPicture = 0
             Form1.PictureBox1.Image = System.Drawing.Image.FromFile(SpecialName(picNum))
 
-            ScalenName = SpecialName(picNum)
+            ShownPicName = SpecialName(picNum)
             Form1.PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
         End If
         Exit Sub
@@ -469,11 +469,11 @@ L1:
     End Sub
 
     ''' <summary>
-    ''' n_day bounds the loop, so days beyond the current month's length are ignored.
+    ''' CalMonthDays bounds the loop, so days beyond the current month's length are ignored.
     ''' </summary>
     Public Sub ScheduleDisplay(ByVal code As Integer)
 
-        For inx As Integer = 1 To n_day
+        For inx As Integer = 1 To CalMonthDays
             If Schedule(inx) > 0 Then
                 If code = 0 Then
                     If NowYear = CalYear And NowMonth = CalMonth And NowDay = inx Then
@@ -633,7 +633,7 @@ L1:
         Form1.PictureBox1.Image = System.Drawing.Image.FromFile(DayFname)
         Form1.PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
 
-        ScalenName = DayFname
+        ShownPicName = DayFname
         Exit Sub
 L0:
         ' flagFile stays -1 until the header has been read, which lets the handler tell a missing

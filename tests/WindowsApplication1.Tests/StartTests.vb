@@ -85,7 +85,7 @@ Public Class StartTests
     <Fact>
     Public Sub SubstituteHolidayAtTheMonthsEndDoesNotDependOnTodaysMonth()
         ' 4/29/2029 is a Sunday; the year is drawn in February, a 28-day month.
-        n_day = 28
+        CalMonthDays = 28
         Dim f As New WindowsApplication1.Form4()
         GetType(WindowsApplication1.Form4).GetMethod("SkeletonCalendar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {2029, 4})
         Assert.Equal(255L, MojiColor(f)(30))
